@@ -57,7 +57,7 @@ Public Class FrmURLBlocker
 
     Private Sub MultiLanguage()
 
-        If WMPCL.MultiLanguage.CurrentLanguage <> WMPCL.MultiLanguage.LanguageType.en_US.ToString Then
+        If WMPCL.MultiLanguage.CurrentLanguage <> WMPCL.MultiLanguage.LanguageType.TW.ToString Then
             WMPCL.MultiLanguage.ComponentUpdateLangText(biAdd, 87)
             WMPCL.MultiLanguage.ComponentUpdateLangText(biEdit, 122)
             WMPCL.MultiLanguage.ComponentUpdateLangText(biRemove, 45)
@@ -180,7 +180,7 @@ Public Class FrmURLBlocker
             Dim stCurrent As DevComponents.AdvTree.Node = e.Cell.Parent
 
             If e.Cell.ColumnHeader Is chURL Then
-                If MyClsRegex.IsDomain(stCurrent.Text) = False Then
+                If MyClsRegex.IsDomain(e.NewText) = False Then
                     stCurrent.Remove()
                     Return
                 End If
@@ -231,8 +231,10 @@ Public Class FrmURLBlocker
         ' Nodes are changed only after Load finishes. Before that, only the check-all state is
         ' recomputed.
         If isInitialized = True Then
+            ' Read once: each node's AfterCheck recomputes the box's state while the loop runs.
+            Dim bChecked As Boolean = cbiCheckAll.Checked
             For Each knCurrent As DevComponents.AdvTree.Node In atURLBlocker.Nodes
-                knCurrent.Checked = cbiCheckAll.Checked
+                knCurrent.Checked = bChecked
             Next
         End If
 

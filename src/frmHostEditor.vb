@@ -1,0 +1,4 @@
+Public Class frmHostEditor
+    Inherits Form
+
+End Class
