@@ -17,10 +17,9 @@ Public Class StartTests
         Dim psi As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "URLManager.exe") & """") With {
             .UseShellExecute = False, .RedirectStandardError = True}
         Using p As Process = Process.Start(psi)
-            Dim strError As String = p.StandardError.ReadToEnd()
             Assert.True(p.WaitForExit(60000))
             Assert.Equal(0, p.ExitCode)
-            Assert.Contains("not registered", strError)
+            Assert.Contains("not registered", p.StandardError.ReadToEnd())
         End Using
     End Sub
 

@@ -43,7 +43,7 @@ Public Class ShowHelpTip
     End Sub
 
     ' Shows the text centred on the form for the given milliseconds.
-    Public Shared Sub ShowToastNotification(frm As Form, strText As String, iMilliseconds As Integer, position As eToastPosition, bA As Boolean, bB As Boolean)
+    Public Shared Sub ShowToastNotification(frm As Form, strText As String, iMilliseconds As Integer, position As eToastPosition, bOption1 As Boolean, bOption2 As Boolean)
         Dim lbl As New Label With {.Text = strText, .AutoSize = True, .BackColor = SystemColors.Info, .Padding = New Padding(12)}
         frm.Controls.Add(lbl)
         lbl.Location = New Point((frm.ClientSize.Width - lbl.Width) \ 2, (frm.ClientSize.Height - lbl.Height) \ 2)
