@@ -26,7 +26,10 @@ Namespace DotNetBar
         Protected Sub SetView(c As Control)
             View = c
             AddHandler c.Click, Sub() RaiseClick()
-            If Owner IsNot Nothing Then Owner.Controls.Add(c)
+            If Owner IsNot Nothing Then
+                Owner.Controls.Add(c)
+                Owner.Controls.SetChildIndex(c, Owner.Items.IndexOf(Me))
+            End If
         End Sub
 
         Public Property Text As String
