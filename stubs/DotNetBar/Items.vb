@@ -50,6 +50,13 @@ Namespace DotNetBar
             End Set
         End Property
 
+        ' The control of an item shown as a check box or a toggle button.
+        Protected ReadOnly Property Box As CheckBox
+            Get
+                Return DirectCast(View, CheckBox)
+            End Get
+        End Property
+
         Public Property Width As Integer
             Get
                 Return View.Width
@@ -106,10 +113,10 @@ Namespace DotNetBar
 
         Public Property Checked As Boolean
             Get
-                Return DirectCast(View, CheckBox).Checked
+                Return Box.Checked
             End Get
             Set(value As Boolean)
-                DirectCast(View, CheckBox).Checked = value
+                Box.Checked = value
             End Set
         End Property
 
@@ -182,12 +189,6 @@ Namespace DotNetBar
             AddHandler Box.CheckedChanged, Sub() RaiseEvent CheckedChanged(Me, New CheckBoxChangeEventArgs)
         End Sub
 
-        Private ReadOnly Property Box As CheckBox
-            Get
-                Return DirectCast(View, CheckBox)
-            End Get
-        End Property
-
         Public Property Checked As Boolean
             Get
                 Return Box.Checked
@@ -219,7 +220,7 @@ Namespace DotNetBar
 
         Public Sub New()
             SetView(New CheckBox With {.Appearance = Appearance.Button, .TextAlign = ContentAlignment.MiddleCenter})
-            AddHandler DirectCast(View, CheckBox).CheckedChanged, Sub() ShowValue()
+            AddHandler Box.CheckedChanged, Sub() ShowValue()
         End Sub
 
         Private Sub ShowValue()
@@ -228,10 +229,10 @@ Namespace DotNetBar
 
         Public Property Value As Boolean
             Get
-                Return DirectCast(View, CheckBox).Checked
+                Return Box.Checked
             End Get
             Set(value As Boolean)
-                DirectCast(View, CheckBox).Checked = value
+                Box.Checked = value
             End Set
         End Property
 
@@ -257,10 +258,10 @@ Namespace DotNetBar
 
         Public Property ButtonWidth As Integer
             Get
-                Return View.Width
+                Return Width
             End Get
             Set(value As Integer)
-                View.Width = value
+                Width = value
             End Set
         End Property
 
