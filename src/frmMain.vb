@@ -75,7 +75,7 @@ Public Class frmMain
     End Sub
 
     '----載入子表單
-    Public Sub ipPrivacyProtector_ItemClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ipURLManager.ItemClick
+    Public Sub ipURLManager_ItemClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ipURLManager.ItemClick
         ' Items that are not ButtonItem are ignored.
         If TypeOf sender Is DevComponents.DotNetBar.ButtonItem Then
             WMPCL.FormSetting.WaitCursor(True, Me, Nothing)

@@ -28,7 +28,7 @@ Public Class StartTests
         Dim frm As New frmMainBehindCheck()
         frm.Show()
         For Each bi As DevComponents.DotNetBar.ButtonItem In {frm.biFavChecker, frm.biHostEditor, frm.biURLBlocker, frm.biFavChecker}
-            frm.ipPrivacyProtector_ItemClick(bi, EventArgs.Empty)
+            bi.RaiseClick()
             Application.DoEvents()
             Assert.Equal(bi.Text, frm.liStatus.Text)
             Assert.True(bi.Checked)
