@@ -96,20 +96,20 @@ Public Class FrmURLBlocker
 
     Private Sub BiAddDomain_Click(sender As Object, e As EventArgs) Handles biAdd.Click
 
-        Dim stNewNode As New DevComponents.AdvTree.Node("NewDomain")
-        atURLBlocker.Nodes.Add(stNewNode)
+        Dim ndNewNode As New DevComponents.AdvTree.Node("NewDomain")
+        atURLBlocker.Nodes.Add(ndNewNode)
 
         ' New nodes start checked with the blocked image, the same checked-to-image mapping that
         ' AfterCheck uses.
-        stNewNode.Checked = True
-        stNewNode.Image = o_URLBlocker.imgBlocked
-        stNewNode.CheckBoxVisible = True
+        ndNewNode.Checked = True
+        ndNewNode.Image = o_URLBlocker.imgBlocked
+        ndNewNode.CheckBoxVisible = True
 
-        FormSetting.SetAdvTreeNodeHeightFromContext(stNewNode)
+        FormSetting.SetAdvTreeNodeHeightFromContext(ndNewNode)
 
         ' Editing starts at once so the placeholder name is replaced; AfterCellEditComplete then
         ' validates it.
-        stNewNode.BeginEdit()
+        ndNewNode.BeginEdit()
 
     End Sub
 
@@ -158,12 +158,12 @@ Public Class FrmURLBlocker
 
     Private Sub AtURLBlocker_AfterCheck(sender As Object, e As AdvTreeCellEventArgs) Handles atURLBlocker.AfterCheck
 
-        Dim knCurrent As DevComponents.AdvTree.Node = e.Cell.Parent
+        Dim ndCurrent As DevComponents.AdvTree.Node = e.Cell.Parent
 
-        If knCurrent.Checked = True Then
-            knCurrent.Image = o_URLBlocker.imgBlocked
+        If ndCurrent.Checked = True Then
+            ndCurrent.Image = o_URLBlocker.imgBlocked
         Else
-            knCurrent.Image = o_URLBlocker.imgURL
+            ndCurrent.Image = o_URLBlocker.imgURL
         End If
 
         SetControlStatus()
@@ -177,20 +177,20 @@ Public Class FrmURLBlocker
             ' so both see the normalized value.
             e.NewText = MyClsRegex.GetMatchedDomain(e.NewText)
 
-            Dim stCurrent As DevComponents.AdvTree.Node = e.Cell.Parent
+            Dim ndCurrent As DevComponents.AdvTree.Node = e.Cell.Parent
 
             If e.Cell.ColumnHeader Is chURL Then
                 If MyClsRegex.IsDomain(e.NewText) = False Then
-                    stCurrent.Remove()
+                    ndCurrent.Remove()
                     Return
                 End If
             End If
 
-            For Each stDefaultItem As DevComponents.AdvTree.Node In atURLBlocker.Nodes
-                If Not stDefaultItem Is e.Cell.Parent Then
+            For Each ndOther As DevComponents.AdvTree.Node In atURLBlocker.Nodes
+                If Not ndOther Is e.Cell.Parent Then
                     ' Names are compared case-insensitively, so "Example.com" counts as a
                     ' duplicate of "example.com".
-                    If e.NewText.ToLower = stDefaultItem.Text.ToLower Then
+                    If e.NewText.ToLower = ndOther.Text.ToLower Then
                         ShowHelpTip.ShowToastNotification(Me, strDuplicateItemMsg, 4000, eToastPosition.MiddleCenter, False, False)
                         e.Cancel = True
                         ' The edited node itself is removed, so a duplicate newly added node is
@@ -212,11 +212,11 @@ Public Class FrmURLBlocker
 
     End Sub
 
-    Private Sub CbiEdge_CheckedChanged(sender As Object, e As DevComponents.DotNetBar.CheckBoxChangeEventArgs) Handles cbiEdge.CheckedChanged,
+    Private Sub CbiBrowser_CheckedChanged(sender As Object, e As DevComponents.DotNetBar.CheckBoxChangeEventArgs) Handles cbiEdge.CheckedChanged,
                                                                                                                       cbiChrome.CheckedChanged,
                                                                                                                       cbiFirefox.CheckedChanged
 
-        Dim ck As CheckBoxItem = CType(sender, CheckBoxItem)
+        Dim ck As CheckBoxItem = sender
         ' When the user unchecks the last browser, the box is checked again, so a save always
         ' targets at least one browser. At load with no saved browsers, all three can still be
         ' unchecked.
@@ -233,8 +233,8 @@ Public Class FrmURLBlocker
         If isInitialized = True Then
             ' Read once: each node's AfterCheck recomputes the box's state while the loop runs.
             Dim bChecked As Boolean = cbiCheckAll.Checked
-            For Each knCurrent As DevComponents.AdvTree.Node In atURLBlocker.Nodes
-                knCurrent.Checked = bChecked
+            For Each ndCurrent As DevComponents.AdvTree.Node In atURLBlocker.Nodes
+                ndCurrent.Checked = bChecked
             Next
         End If
 

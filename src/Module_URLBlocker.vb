@@ -42,13 +42,13 @@ Module Module_URLBlocker
             Using rk As RegistryKey = SettingsKey()
                 For Each strItem As String In rk.GetValue("Domains", New String() {})
                     ' Each item is "1|domain" when checked, "0|domain" when not.
-                    Dim stNode As New Node(strItem.Substring(2))
-                    o_Tree.Nodes.Add(stNode)
-                    stNode.CheckBoxVisible = True
-                    stNode.Checked = strItem.StartsWith("1")
-                    stNode.Image = If(stNode.Checked, imgBlocked, imgURL)
+                    Dim ndItem As New Node(strItem.Substring(2))
+                    o_Tree.Nodes.Add(ndItem)
+                    ndItem.CheckBoxVisible = True
+                    ndItem.Checked = strItem.StartsWith("1")
+                    ndItem.Image = If(ndItem.Checked, imgBlocked, imgURL)
                 Next
-                bChecked = CInt(rk.GetValue("BlockMode", 1)) = 1
+                bChecked = rk.GetValue("BlockMode", 1) = 1
             End Using
         End Sub
 
@@ -72,9 +72,9 @@ Module Module_URLBlocker
         Public Sub SetAllBrowsers(bBlockMode As Boolean, bEdge As Boolean, bChrome As Boolean, bFirefox As Boolean)
             Dim lsItems As New List(Of String)
             Dim lsChecked As New List(Of String)
-            For Each stNode As Node In o_Tree.Nodes
-                lsItems.Add(If(stNode.Checked, "1|", "0|") & stNode.Text)
-                If stNode.Checked Then lsChecked.Add(stNode.Text)
+            For Each ndItem As Node In o_Tree.Nodes
+                lsItems.Add(If(ndItem.Checked, "1|", "0|") & ndItem.Text)
+                If ndItem.Checked Then lsChecked.Add(ndItem.Text)
             Next
             Using rk As RegistryKey = SettingsKey()
                 rk.SetValue("Domains", lsItems.ToArray(), RegistryValueKind.MultiString)
